@@ -152,6 +152,8 @@ Partial Public Class FrmMain
 
     Dim AutoUpdate As Integer
     Dim AutoUpdateInterval As Single
+    ' The interval that VarStep compares the next value with.
+    Dim d As Single
     Dim bypass_auto_update As Integer
     Dim key_pressed As Integer
 
