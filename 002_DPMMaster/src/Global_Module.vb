@@ -52,7 +52,8 @@ Module Global_Module
     Public PRITY() As Integer = {0, 2, 1}
     Public PRITY_SHOW() As String = {"None", "Even", "Odd"}
     Public WithEvents SerialPort1 As New SerialPort
-    Private WithEvents Timer1 As New System.Timers.Timer
+    ' Fires once for each Start, so that no late Elapsed stops the next Start.
+    Private WithEvents Timer1 As New System.Timers.Timer With {.AutoReset = False}
     Private Timer1_Run As Integer
     Public FailCount As Integer
     ''' <summary>
@@ -472,8 +473,10 @@ Module Global_Module
 
 
     Private Sub Timer1_Elapsed(sender As Object, e As EventArgs) Handles Timer1.Elapsed
-        Timer1_Run = 0
+        ' Stop before the flag is cleared: the spinning thread sets Interval next, and must not
+        ' do so while Stop is still running.
         Timer1.Stop()
+        Timer1_Run = 0
 
     End Sub
 

@@ -21,12 +21,18 @@ static class MeterSim
             return 2;
         }
         foreach (string file in args.Skip(1)) Load(file);
-        using (var port = new FileStream(args[0], FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1))
+        Console.WriteLine("MeterSim: meters " + string.Join(", ", Meters.Keys) + " on " + args[0]);
+        while (true)
         {
-            Console.WriteLine("MeterSim: meters " + string.Join(", ", Meters.Keys) + " on " + args[0]);
-            Serve(port);
+            // A pseudo-terminal can fail a read when its other end goes away: open it again.
+            try
+            {
+                using (var port = new FileStream(args[0], FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1))
+                    Serve(port);
+            }
+            catch (IOException) { }
+            System.Threading.Thread.Sleep(100);
         }
-        return 0;
     }
 
     static void Load(string file)
