@@ -395,8 +395,9 @@ comm_err:
             ' row, set to reg_addr. That is 0 after PT Primary, 1 after a DPM380 demand interval,
             ' and 2 after a DPM680 demand interval, the same values CellValueChanged puts in the
             ' grid.
+            ' Grid rows map to Table_Description past the hidden rows, as in CellValueChanged.
             If Me.Text = "DPM380" Or Me.Text = "DM38" Then
-                Select Case Table_Description(row_n)
+                Select Case Table_Description(If(row_n > 3, row_n + 5, row_n))
                     Case "PT Primary"
                         reg_addr = 0
                         bitset = True
@@ -405,7 +406,7 @@ comm_err:
                         bitset = True 'Power Demand Interval true
                 End Select
             ElseIf Me.Text = "DPM680" Then
-                Select Case Table_Description(row_n)
+                Select Case Table_Description(If(row_n > 7, row_n + 1, row_n))
                     Case "Power Demand Interval"
                         reg_addr = 2 'Regis addres of Power Demand Interval
                         bitset = True 'Power Demand Interval true

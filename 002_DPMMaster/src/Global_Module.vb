@@ -642,7 +642,7 @@ Module Global_Module
             Try
                 Dim Array_temp() As Byte
 
-                Array_temp = reg.GetValue("shell1", False)
+                Array_temp = reg.GetValue("Shell1", False)
                 ' Each stored byte becomes one character. A missing value or a failed conversion
                 ' is caught, and the text built so far is returned.
                 For i As Integer = 0 To Array_temp.Length - 1

@@ -105,6 +105,10 @@ Public NotInheritable Class Ui
         End While
     End Sub
 
+    Public Shared Sub PressEnter(ByVal target As Control)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {New KeyEventArgs(Keys.Enter)})
+    End Sub
+
     Public Shared Function FindControl(Of T As Control)(ByVal parent As Control) As IEnumerable(Of T)
         Return parent.Controls.OfType(Of T)().Concat(parent.Controls.Cast(Of Control)().SelectMany(Function(c) FindControl(Of T)(c)))
     End Function
