@@ -183,7 +183,7 @@ Partial Public Class FrmMain
         MaxRealPowerDemand = nebMaxRealPowerDemand.Text
         ApparentPowerDemand = nebApparentPowerDemand.Text
         ReactivePowerDemand = nebReactivePowerDemand.Text
-        SeqCurrP = nebPosSeqPhaseVolt.Text
+        SeqCurrP = nebPosSeqCurrent.Text
         SeqCurrN = nebNegSeqCurrent.Text
         ZeroSeqCurr = nebZeroSeqCurrent.Text
         CurrDemandA = nebCurrentDemandA.Text
