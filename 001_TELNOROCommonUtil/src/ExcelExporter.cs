@@ -48,8 +48,7 @@ namespace TELNORO.Common.Util
                 // reflection, so this class has no compile-time reference to the Excel interop
                 // assembly. Creating an exporter starts an Excel process even if no export is run
                 // later.
-                Type oApp = Type.GetTypeFromProgID("Excel.Application");
-                objApp = Activator.CreateInstance(oApp);
+                objApp = Microsoft.VisualBasic.Interaction.CreateObject("Excel.Application", "");
                 mHTable = new Hashtable();
                 // Maps 1 to 26 onto column letters for building A1 style addresses. Keys are boxed
                 // ints, so a lookup must use an int key; a key of 0 or above 26 returns null and

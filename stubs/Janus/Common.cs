@@ -53,3 +53,24 @@ namespace Janus.Windows.EditControls
         public void EndInit() { }
     }
 }
+
+namespace Janus.Windows.CalendarCombo
+{
+    /// <summary>A date box that drops down a calendar.</summary>
+    public class CalendarCombo : System.Windows.Forms.DateTimePicker { }
+}
+
+namespace Janus.Data
+{
+    /// <summary>A condition on the value of a column, such as a filter on a grid's rows.</summary>
+    public class FilterCondition
+    {
+        public FilterCondition(string columnKey, Janus.Windows.GridEX.ConditionOperator conditionOperator, object value)
+        {
+            ColumnKey = columnKey; ConditionOperator = conditionOperator; Value = value;
+        }
+        public string ColumnKey { get; }
+        public Janus.Windows.GridEX.ConditionOperator ConditionOperator { get; }
+        public object Value { get; }
+    }
+}

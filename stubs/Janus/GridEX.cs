@@ -1,8 +1,10 @@
 // Stand-in for the Janus GridEX control (a commercial library that can't be had here): a grid
 // that shows a bound table, finds its columns by key and lets a column be edited with a combo
-// box filled from its value list, raising the GridEX events in the order that callers rely on.
+// box filled from its value list, raising the GridEX events in the order that callers rely on;
+// it also finds, selects, prints and exports the bound rows.
 using System;
 using System.Collections.Generic;
+using System.Collections;
 using System.ComponentModel;
 using System.Data;
 using System.Drawing;
@@ -14,6 +16,24 @@ namespace Janus.Windows.GridEX
     public enum EditType { NoEdit, TextBox, Combo }
     public enum EnterKeyBehavior { None, NextCell, TabToNextCell }
     public enum VisualStyle { Standard, VS2005, Office2007 }
+    public enum InheritableBoolean { Default, True, False }
+    public enum RowType { Record, GroupHeader }
+    public enum ColumnType { Text, Image }
+    public enum ConditionOperator { Equal, NotEqual }
+    public enum ButtonStyle { NoButton, Ellipsis, ComboBox }
+    public enum CellButtonDisplayMode { Always, CurrentRow, OnEdit }
+    public enum GridEXBuiltInText { ItemOfCountFormat }
+
+    /// <summary>The texts that the grid shows in its own parts, such as the record navigator.</summary>
+    public class GridEXBuiltInTextList
+    {
+        readonly Dictionary<GridEXBuiltInText, string> texts = new Dictionary<GridEXBuiltInText, string>();
+        public string this[GridEXBuiltInText key]
+        {
+            get { string text; return texts.TryGetValue(key, out text) ? text : null; }
+            set { texts[key] = value; }
+        }
+    }
 
     public class GridEXFormatStyle
     {
@@ -33,7 +53,14 @@ namespace Janus.Windows.GridEX
         public object Value { get; set; }
     }
 
-    public class GridEXValueListItemCollection : List<GridEXValueListItem> { }
+    public class GridEXValueListItemCollection : List<GridEXValueListItem>
+    {
+        /// <summary>The item that stands for a value, or null.</summary>
+        public GridEXValueListItem this[object value]
+        {
+            get { return this.FirstOrDefault(i => Equals(i.Value, value) || Convert.ToString(i.Value) == Convert.ToString(value)); }
+        }
+    }
 
     public class GridEXColumn
     {
@@ -44,7 +71,20 @@ namespace Janus.Windows.GridEX
         /// <summary>NoEdit until a caller opens the column to editing.</summary>
         public EditType EditType { get; set; }
         public bool HasValueList { get; set; }
-        public GridEXValueListItemCollection ValueList { get; } = new GridEXValueListItemCollection();
+        readonly GridEXValueListItemCollection valueList = new GridEXValueListItemCollection();
+        /// <summary>Null while the column has no value list.</summary>
+        public GridEXValueListItemCollection ValueList { get { return HasValueList ? valueList : null; } }
+        public bool Visible { get; set; } = true;
+        public ColumnType ColumnType { get; set; }
+        public ButtonStyle ButtonStyle { get; set; }
+        public CellButtonDisplayMode ButtonDisplayMode { get; set; }
+    }
+
+    /// <summary>A caption over a group of columns.</summary>
+    public class GridEXColumnSet
+    {
+        public string Caption { get; set; } = "";
+        public bool Visible { get; set; } = true;
     }
 
     public class GridEXColumnCollection : List<GridEXColumn>
@@ -55,6 +95,9 @@ namespace Janus.Windows.GridEX
     public class GridEXTable
     {
         public GridEXColumnCollection Columns { get; } = new GridEXColumnCollection();
+        public List<GridEXColumnSet> ColumnSets { get; } = new List<GridEXColumnSet>();
+        /// <summary>The filter that the user applied to the rows, or null.</summary>
+        public Janus.Data.FilterCondition FilterApplied { get; set; }
     }
 
     public class GridEXCell
@@ -67,6 +110,27 @@ namespace Janus.Windows.GridEX
             get { return row[Column.Key]; }
             set { row.Row[Column.Key] = value; }
         }
+        /// <summary>What the cell shows: the value list's text for the value, or the value as text.</summary>
+        public string Text
+        {
+            get
+            {
+                GridEXValueListItem item = Column.ValueList?[Value];
+                return item != null ? item.Text : Convert.ToString(Value);
+            }
+        }
+    }
+
+    /// <summary>The cells of a row, in column order, by position or by column key.</summary>
+    public class GridEXCellCollection : IEnumerable<GridEXCell>
+    {
+        readonly List<GridEXCell> cells;
+        internal GridEXCellCollection(IEnumerable<GridEXCell> cells) { this.cells = cells.ToList(); }
+        public int Count { get { return cells.Count; } }
+        public GridEXCell this[int index] { get { return cells[index]; } }
+        public GridEXCell this[string key] { get { return cells.First(c => c.Column.Key == key); } }
+        public IEnumerator<GridEXCell> GetEnumerator() { return cells.GetEnumerator(); }
+        IEnumerator IEnumerable.GetEnumerator() { return GetEnumerator(); }
     }
 
     public class GridEXRow
@@ -80,10 +144,25 @@ namespace Janus.Windows.GridEX
         }
 
         public int RowIndex { get; }
-        public GridEXCell Cells(string key) { return new GridEXCell(row, grid.RootTable.Columns[key]); }
+        public RowType RowType { get { return RowType.Record; } }
+        public GridEXTable Table { get { return grid.RootTable; } }
+        public GridEXCellCollection Cells
+        {
+            get { return new GridEXCellCollection(grid.RootTable.Columns.Select(c => new GridEXCell(row, c))); }
+        }
         /// <summary>Puts back the value that the last edit in this row replaced.</summary>
         public void CancelEdit() { grid.UndoEdit(RowIndex); }
     }
+
+    public class GridEXSelectedItem
+    {
+        readonly GridEXRow row;
+        internal GridEXSelectedItem(GridEXRow row) { this.row = row; }
+        public GridEXTable Table { get { return row.Table; } }
+        public GridEXRow GetRow() { return row; }
+    }
+
+    public class GridEXSelectedItemCollection : List<GridEXSelectedItem> { }
 
     public class ColumnActionEventArgs : EventArgs
     {
@@ -105,6 +184,7 @@ namespace Janus.Windows.GridEX
         readonly DataGridView view = new DataGridView();
         readonly ComboBox editor = new ComboBox();
         DataView rows;
+        object dataSource;
         int lastRow = -1;
         // The cell under edit, and the value that it held before.
         int editRow = -1, editColumn = -1;
@@ -150,8 +230,79 @@ namespace Janus.Windows.GridEX
         public int ScrollBarWidth { get; set; }
         public VisualStyle VisualStyle { get; set; }
 
+        public GridEXFormatStyle SelectedFormatStyle { get; } = new GridEXFormatStyle();
+        public GridEXBuiltInTextList BuiltInTexts { get; } = new GridEXBuiltInTextList();
+        /// <summary>False keeps every cell from being edited.</summary>
+        public InheritableBoolean AllowEdit { get; set; }
+        public InheritableBoolean AllowAddNew { get; set; }
+
         public void BeginInit() { }
         public void EndInit() { }
+
+        /// <summary>The DataTable or DataView that the grid shows.</summary>
+        public object DataSource
+        {
+            get { return dataSource; }
+            set { SetDataBinding(value, ""); }
+        }
+
+        public int RowCount { get { return rows == null ? 0 : rows.Count; } }
+
+        /// <summary>The position of the current row, -1 when there is none.</summary>
+        public int Row
+        {
+            get { return view.CurrentCell == null ? -1 : view.CurrentCell.RowIndex; }
+            set { view.CurrentCell = view.Rows[value].Cells.Cast<DataGridViewCell>().First(c => c.Visible); }
+        }
+
+        public GridEXRow GetRow() { return CurrentRow; }
+
+        public GridEXRow[] GetRows()
+        {
+            return Enumerable.Range(0, RowCount).Select(GetRow).ToArray();
+        }
+
+        /// <summary>The value of a column in the current row, or null when there is no current row.</summary>
+        public object GetValue(string columnKey)
+        {
+            GridEXRow row = CurrentRow;
+            return row == null ? null : row.Cells[columnKey].Value;
+        }
+
+        /// <summary>The selected rows, in their order in the grid.</summary>
+        public GridEXSelectedItemCollection SelectedItems
+        {
+            get
+            {
+                var items = new GridEXSelectedItemCollection();
+                items.AddRange(view.SelectedCells.Cast<DataGridViewCell>().Select(c => c.RowIndex).Distinct()
+                    .OrderBy(i => i).Select(i => new GridEXSelectedItem(GetRow(i))));
+                return items;
+            }
+        }
+
+        /// <summary>
+        /// Makes the first row after startRow (before it when direction is negative) whose column
+        /// meets the condition the current row; false when none does.
+        /// </summary>
+        public bool Find(GridEXColumn column, ConditionOperator conditionOperator, object value, int startRow, int direction)
+        {
+            for (int i = startRow + Math.Sign(direction); i >= 0 && i < RowCount; i += Math.Sign(direction))
+            {
+                bool equal = Convert.ToString(rows[i][column.Key]) == Convert.ToString(value);
+                if (equal != (conditionOperator == ConditionOperator.Equal)) continue;
+                Row = i;
+                return true;
+            }
+            return false;
+        }
+
+        public void SelectCurrentCellText()
+        {
+            if (view.CurrentCell != null) view.CurrentCell.Selected = true;
+        }
+
+        public void AutoSizeColumns() { view.AutoResizeColumns(); }
 
         /// <summary>The row that holds the current cell; while a cell is edited, the row of that cell.</summary>
         public GridEXRow CurrentRow
@@ -173,6 +324,7 @@ namespace Janus.Windows.GridEX
         {
             EndEdit();
             lastRow = -1;
+            this.dataSource = dataSource;
             rows = dataSource as DataView ?? (dataSource as DataTable)?.DefaultView;
             RootTable.Columns.Clear();
             if (rows != null)
@@ -193,7 +345,7 @@ namespace Janus.Windows.GridEX
                 SelectionChanged?.Invoke(this, EventArgs.Empty);
             }
             GridEXColumn column = RootTable.Columns.FirstOrDefault(c => c.Index == cell.ColumnIndex);
-            if (column != null && column.EditType != EditType.NoEdit && editRow < 0) BeginEdit(cell, column);
+            if (column != null && column.EditType != EditType.NoEdit && AllowEdit != InheritableBoolean.False && editRow < 0) BeginEdit(cell, column);
         }
 
         void BeginEdit(DataGridViewCell cell, GridEXColumn column)

@@ -1,0 +1,11 @@
+using System.Windows.Forms;
+
+namespace TELNORO.Common.Controls
+{
+	/// <summary>
+	/// A drop-down list for choosing one item.
+	/// </summary>
+	public class AdvanceCombo : ComboBox
+	{
+	}
+}
