@@ -202,10 +202,8 @@ namespace TELNORO.Common.Util
                         col2.Caption = "Mtrl Substitute(1 = YES, 0 = NO)";
                     }
 
-                    // Unlike the data loop below, this header loop does not skip Image columns. If
-                    // the grid has a visible captioned Image column, the headers move one place
-                    // right of their data from that point on.
-                    if (col2.Visible && col2.Caption.Length != 0)
+                    // Image columns are skipped, as in the data loop below.
+                    if (col2.Visible && col2.Caption.Length != 0 && col2.ColumnType != Janus.Windows.GridEX.ColumnType.Image)
                     {
                         Cell(row, col, col2.Caption, oSheet);
                         col++;

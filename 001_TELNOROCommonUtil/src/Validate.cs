@@ -201,10 +201,10 @@ namespace TELNORO.Common.Util
 		/// <param name="input">Input is the converting strg</param>
 		/// <returns></returns>
 		public static string convertLocaleDouble(String input){
-			// Commas are replaced first; under a culture whose decimal separator is a comma, the
-			// second Replace still leaves them as commas.
-			input = input.Replace(",",NumberFormatInfo.CurrentInfo.NumberGroupSeparator);
-			return  input.Replace(".",NumberFormatInfo.CurrentInfo.NumberDecimalSeparator);
+			// Commas are held aside while dots are replaced, so under a culture whose group
+			// separator is a dot they are not turned a second time.
+			input = input.Replace(",","\0").Replace(".",NumberFormatInfo.CurrentInfo.NumberDecimalSeparator);
+			return  input.Replace("\0",NumberFormatInfo.CurrentInfo.NumberGroupSeparator);
 		}
 		/// <summary>
 		/// Validate the input time 

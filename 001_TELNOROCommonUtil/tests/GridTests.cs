@@ -19,13 +19,14 @@ namespace TELNORO.Common.Util.Tests
         {
             var table = new DataTable();
             table.Columns.Add("Code");
-            foreach (string number in new[] { "Contract", "Sub", "State", "Qty" }) table.Columns.Add(number, typeof(int));
-            table.Columns.Add("Note");
+            foreach (string number in new[] { "Contract", "Sub", "State" }) table.Columns.Add(number, typeof(int));
             table.Columns.Add("Photo", typeof(Bitmap));
+            table.Columns.Add("Qty", typeof(int));
+            table.Columns.Add("Note");
             table.Columns.Add("Key");
-            table.Rows.Add("A1", 1, 0, 1, 5, "first\rline", new Bitmap(1, 1), "k1");
-            table.Rows.Add("B2", 0, 1, 2, 7, DBNull.Value, new Bitmap(1, 1), "k2");
-            table.Rows.Add("C3", 1, 1, 9, 9, "red", new Bitmap(1, 1), "k3");
+            table.Rows.Add("A1", 1, 0, 1, new Bitmap(1, 1), 5, "first\rline", "k1");
+            table.Rows.Add("B2", 0, 1, 2, new Bitmap(1, 1), 7, DBNull.Value, "k2");
+            table.Rows.Add("C3", 1, 1, 9, new Bitmap(1, 1), 9, "red", "k3");
             return table;
         }
 
@@ -125,10 +126,10 @@ namespace TELNORO.Common.Util.Tests
                 grid.RootTable.ColumnSets.Add(new GridEXColumnSet { Caption = "Amounts" });
                 string[] shown = Excel(() => new ExcelExporter().ExportToExcel(grid, new Dictionary<string, Color> { { "red", Color.Red } }, 2));
                 Assert.Equal(new[] { "[Sheet1]", "A1 = Order (format @)", "B1 = Amounts (format @)",
-                    "A2:A6 = A1 (format @)", "B2 = Yes (format @)", "C2 = No (format @)", "D2 = Open (format @)", "E2 = 5 (format @)", "F2 = firstline (format @)",
+                    "A2:A6 = A1 (format @)", "B2 = Yes (format @)", "C2 = No (format @)", "D2 = Open (format @)", "F2 = 5 (format @)", "G2 = firstline (format @)",
                     "A3 = B2 (format @)" }, shown.Take(10));
-                Assert.Contains("F4 =  (format @) (fill FF0000)", shown);
-                Assert.DoesNotContain(shown, line => line.StartsWith("G"));
+                Assert.Contains("G4 =  (format @) (fill FF0000)", shown);
+                Assert.DoesNotContain(shown, line => line.StartsWith("E") || line.StartsWith("H"));
                 Assert.Equal(new[] { "A7:A11 = 3", "A12:A16 = 2", "A17:A21 = 1" }, shown.Where(line => line.Contains(":A")).Skip(1));
                 Grids.Close(grid);
             });
@@ -143,7 +144,7 @@ namespace TELNORO.Common.Util.Tests
                 Grids.Select(grid, 0, 2);
                 Assert.Equal(new[] { "[Sheet1]",
                     "A1 = Code (format @)", "B1 = Contract(1 = YES, 0 = NO) (format @)", "C1 = Mtrl Substitute(1 = YES, 0 = NO) (format @)",
-                    "D1 = State (format @)", "E1 = Qty (format @)", "F1 = Note (format @)", "G1 = Photo (format @)",
+                    "D1 = State (format @)", "E1 = Qty (format @)", "F1 = Note (format @)",
                     "A2 = A1 (format @)", "B2 = '1 (format @)", "C2 = '0 (format @)", "D2 = Open (format @)", "E2 = 5 (format @)", "F2 = firstline (format @)",
                     "A3 = C3 (format @)", "B3 = '1 (format @)", "C3 = '1 (format @)", "D3 = 9 (format @)", "E3 = 9 (format @)", "F3 = red (format @)" },
                     Excel(() => new ExcelExporter().ExportToExcel(grid.SelectedItems)));
@@ -189,8 +190,8 @@ namespace TELNORO.Common.Util.Tests
                 ns.AddNamespace("ss", "urn:schemas-microsoft-com:office:spreadsheet");
                 string[] rows = doc.SelectNodes("//ss:Row", ns).Cast<XmlNode>()
                     .Select(r => string.Join("|", r.SelectNodes("ss:Cell/ss:Data", ns).Cast<XmlNode>().Select(d => d.InnerText))).ToArray();
-                Assert.Equal("Code|Contract|Mtrl Substitute|State|Qty|Note|Photo", rows[0]);
-                Assert.Equal("B2|No|Yes|Closed|7||System.Drawing.Bitmap", rows[2]);
+                Assert.Equal("Code|Contract|Mtrl Substitute|State|Photo|Qty|Note", rows[0]);
+                Assert.Equal("B2|No|Yes|Closed|System.Drawing.Bitmap|7|", rows[2]);
                 Assert.Equal(4, rows.Length);
                 Grids.Close(grid);
             });

@@ -75,7 +75,7 @@ namespace TELNORO.Common.Util.Tests
         public void LocaleDoublesFollowTheCulture()
         {
             Thread.CurrentThread.CurrentCulture = new CultureInfo("de-DE");
-            Assert.Equal("1,234,5", Validate.convertLocaleDouble("1,234.5"));
+            Assert.Equal("1.234,5", Validate.convertLocaleDouble("1,234.5"));
             Assert.True(Validate.isDecimal("123,45", 3, 2));
             Assert.True(Validate.isFloatInput(","));
         }
