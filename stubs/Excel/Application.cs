@@ -1,7 +1,7 @@
 // Stand-in for Microsoft Excel (a host program that can't be had here), started late-bound by its
 // ProgId "Excel.Application": it keeps the cells of the workbooks as the late-bound calls set
-// them, and when it is made visible it shows each sheet not shown before by writing its cells, address and value,
-// to standard output.
+// them, and when it is made visible it shows each sheet not shown before by writing its cells,
+// address and value, to standard output.
 using System;
 using System.Collections.Generic;
 using System.Globalization;

@@ -63,9 +63,12 @@ namespace Janus.Windows.GridEX
 
                 GridEXRow[] rows = PrintedRows();
                 for (; nextRow < rows.Length && y + line <= area.Bottom; nextRow++, y += line)
+                {
+                    GridEXCellCollection cells = rows[nextRow].Cells;
                     for (int i = 0; i < columns.Length; i++)
-                        e.Graphics.DrawString(rows[nextRow].Cells[columns[i].Key].Text, font, Brushes.Black,
+                        e.Graphics.DrawString(cells[columns[i].Key].Text, font, Brushes.Black,
                             new RectangleF(area.Left + i * width, y, width, line));
+                }
                 e.HasMorePages = nextRow < rows.Length;
             }
         }
@@ -99,7 +102,10 @@ namespace Janus.Windows.GridEX.Export
                 xml.WriteStartElement("Table", Spreadsheet);
                 if (IncludeHeaders) WriteRow(xml, columns.Select(c => (object)c.Caption));
                 foreach (GridEXRow row in GridEX.GetRows())
-                    WriteRow(xml, columns.Select(c => c.ValueList != null ? row.Cells[c.Key].Text : row.Cells[c.Key].Value));
+                {
+                    GridEXCellCollection cells = row.Cells;
+                    WriteRow(xml, columns.Select(c => c.ValueList != null ? cells[c.Key].Text : cells[c.Key].Value));
+                }
                 xml.WriteEndDocument();
             }
         }
