@@ -17,10 +17,10 @@ Public Class Frm_comm_setting
         CommPort = CType(ctrCommPort.SelectedItem, String)
 
         result = WriteToRegistry(Microsoft.Win32.RegistryHive.CurrentUser, "SOFTWARE\Dorlaria\DPM_Master\", "BaudRate", BaudRate)
-        WriteToRegistry(Microsoft.Win32.RegistryHive.CurrentUser, "SOFTWARE\Dorlaria\DPM_Master\", "Parity", Parity)
-        WriteToRegistry(Microsoft.Win32.RegistryHive.CurrentUser, "SOFTWARE\Dorlaria\DPM_Master\", "StopBit", StopBit)
-        WriteToRegistry(Microsoft.Win32.RegistryHive.CurrentUser, "SOFTWARE\Dorlaria\DPM_Master\", "RelayAddress", RelayAddress)
-        WriteToRegistry(Microsoft.Win32.RegistryHive.CurrentUser, "SOFTWARE\Dorlaria\DPM_Master\", "CommPort", CommPort)
+        result = WriteToRegistry(Microsoft.Win32.RegistryHive.CurrentUser, "SOFTWARE\Dorlaria\DPM_Master\", "Parity", Parity) And result
+        result = WriteToRegistry(Microsoft.Win32.RegistryHive.CurrentUser, "SOFTWARE\Dorlaria\DPM_Master\", "StopBit", StopBit) And result
+        result = WriteToRegistry(Microsoft.Win32.RegistryHive.CurrentUser, "SOFTWARE\Dorlaria\DPM_Master\", "RelayAddress", RelayAddress) And result
+        result = WriteToRegistry(Microsoft.Win32.RegistryHive.CurrentUser, "SOFTWARE\Dorlaria\DPM_Master\", "CommPort", CommPort) And result
 
         If (result = False) Then
             MessageBox.Show("Fail to update registry!", "Write registry", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -336,6 +336,8 @@ Module Global_Module
         CRC_16(tx_data, tx_data.Length - 3, tx_data(tx_data.Length - 1), tx_data(tx_data.Length - 2))
 
 
+        rx_count = 0
+
         Try
 
 
@@ -350,7 +352,6 @@ Module Global_Module
 
 
             good_data = False
-            rx_count = 0
 
             System.Windows.Forms.Application.DoEvents()
 
@@ -537,7 +538,7 @@ Module Global_Module
             End If
 
         Catch ex As Exception
-
+            Return False
         End Try
 
         Return True
@@ -567,7 +568,7 @@ Module Global_Module
                                   ByVal byte5 As Byte, ByVal byte6 As Byte, _
                                   ByVal byte7 As Byte, ByVal byte8 As Byte) As Int64
 
-        If byte1 And &HFFFFFFFF Then
+        If byte1 And &H80 Then
             Return -1 * (Combine_byte(Not byte1, Not byte2) * 65536 * 65536 * 65536 + _
                         Combine_byte(Not byte3, Not byte4) * 65536 * 65536 + _
                         Combine_byte(Not byte5, Not byte6) * 65536 + _
@@ -607,7 +608,7 @@ Module Global_Module
     Public Function Combine_2Words(ByVal word1 As UInt32, ByVal word2 As UInt32, _
                                   ByVal word3 As UInt32, ByVal word4 As UInt32) As UInt64
 
-        Return word1 * 65536 * 65536 * 65536 + word2 * 65536 * 65536 + word3 * 65536 + word4
+        Return word1 * 65536UL * 65536UL * 65536UL + word2 * 65536 * 65536 + word3 * 65536 + word4
 
     End Function
 

@@ -61,6 +61,16 @@ Public Class StatusTests
                    Assert.Equal("Read Error", form.StatusLabel1.Text)
                    Assert.Equal(Color.Red, form.StatusLabel1.ForeColor)
                    Assert.True(form.BtnUpdateStatus.Enabled)
+
+                   ' A port that cannot be opened, after a good read, is a read error too.
+                   Meter.Connect(1)
+                   form.BtnUpdateStatus.PerformClick()
+                   Assert.Equal("Read OK", form.StatusLabel1.Text)
+                   SerialPort1.Close()
+                   CommPort = "/dev/ttyUSB7"
+                   Assert.False(OpenSerialPort())
+                   form.BtnUpdateStatus.PerformClick()
+                   Assert.Equal("Read Error", form.StatusLabel1.Text)
                End Sub)
     End Sub
 
@@ -143,19 +153,26 @@ Public Class StatusTests
     End Sub
 
     <Fact>
-    Public Sub CheckSignMakesANegativeReading()
+    Public Sub ReadingsKeepTheirSign()
         Assert.Equal(-500L, checkSign(Combine_word(65535, 65036)))
         Assert.Equal(15000L, checkSign(Combine_word(0, 15000)))
+        Assert.Equal(&H100000000000000L, Combine_8byte(1, 0, 0, 0, 0, 0, 0, 0))
+        Assert.Equal(-2L, Combine_8byte(255, 255, 255, 255, 255, 255, 255, 254))
     End Sub
 
     <Fact>
-    Public Sub AnExceptionReplyIsNoAnswer()
+    Public Sub AnExceptionReplyOrAClosedPortIsNoAnswer()
         Ui.Run(Sub()
                    Meter.Connect(1)
                    OpenSerialPort()
                    Dim unheld() As Byte = {1, 3, &H13, &H88, 0, 1, 0, 0}
                    Assert.Equal(80, SendSerialData(unheld, 1, 0))
                    Assert.Equal(&H83, rx_data(1))
+
+                   Meter.Read(1, 4019, 1)
+                   SerialPort1.Close()
+                   Dim frequency() As Byte = {1, 3, &HF, &HB3, 0, 1, 0, 0}
+                   Assert.Equal(0, SendSerialData(frequency, 1, 0))
                End Sub)
     End Sub
 
