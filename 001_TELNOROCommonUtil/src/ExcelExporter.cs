@@ -230,7 +230,7 @@ namespace TELNORO.Common.Util
                                     // The leading apostrophe makes Excel keep the 0 or 1 as text.
                                     // Any value that is not "1", including an empty one, is
                                     // written as 0.
-                                    if (gridCell.Value.ToString() == "1")
+                                    if (Convert.ToString(gridCell.Value) == "1")
                                     {
                                         Cell(row, col, "'1", oSheet);
                                     }
@@ -241,7 +241,7 @@ namespace TELNORO.Common.Util
                                 }
                                 else if (gridCell.Column.Caption.ToString() == "Mtrl Substitute(1 = YES, 0 = NO)")
                                 {
-                                    if (gridCell.Value.ToString() == "1")
+                                    if (Convert.ToString(gridCell.Value) == "1")
                                     {
                                         Cell(row, col, "'1", oSheet);
                                     }
@@ -776,14 +776,14 @@ namespace TELNORO.Common.Util
 
 
             // The output is an HTML table and not a real workbook; Excel opens it by reading the
-            // markup. Column names and cell values are written as they are, without HTML encoding.
+            // markup. Column names and cell values are HTML-encoded.
             sb.Append("<Table border=" + tableborder + ">");
             //헤더 만들기 (ex. <TD>Column1</TD>)
             sb.Append("<TR>");
 
             foreach (DataColumn dc in oDataTable.Columns)
             {
-                sb.Append("<TD>" + boldtagopen + dc.ColumnName + boldtagclose + "</TD>");
+                sb.Append("<TD>" + boldtagopen + System.Net.WebUtility.HtmlEncode(dc.ColumnName) + boldtagclose + "</TD>");
             }
 
             sb.Append("</TR>");
@@ -801,11 +801,11 @@ namespace TELNORO.Common.Util
                     // alignment. DBNull values are written as empty text.
                     if (oRow[dc.ColumnName] is Int64)
                     {
-                        sb.Append("<TD align=right>" + oRow[dc.ColumnName] + "</TD>");
+                        sb.Append("<TD align=right>" + System.Net.WebUtility.HtmlEncode(Convert.ToString(oRow[dc.ColumnName])) + "</TD>");
                     }
                     else
                     {
-                        sb.Append("<TD>" + oRow[dc.ColumnName] + "</TD>");
+                        sb.Append("<TD>" + System.Net.WebUtility.HtmlEncode(Convert.ToString(oRow[dc.ColumnName])) + "</TD>");
                     }
                 }
 

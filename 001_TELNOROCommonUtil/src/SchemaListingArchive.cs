@@ -160,6 +160,7 @@ namespace TELNORO.Common.Util
 			}
 
 			mFilterSchemaNameLocation = filterSchemaNameLocation;
+			mRepositoryPath = filterSchemaNameLocation;
 			mSchemaListing.Load(mFilterSchemaNameLocation);
 
 			mXmlHelp = new XmlHelper(mSchemaListing);
@@ -176,6 +177,7 @@ namespace TELNORO.Common.Util
 				{
 					Module module = new Module();
 					module.mName = moduleId;
+					module.mAlias = mXmlHelp.getAttr(moduleNode.Attributes, MODULE_ALIAS);
 					populateModuleColumnInfo(module, moduleNode);
 					mModules.Add(module);
 				}
@@ -207,6 +209,7 @@ namespace TELNORO.Common.Util
 				{
 					Module module = new Module();
 					module.mName = moduleId;
+					module.mAlias = mXmlHelp.getAttr(moduleNode.Attributes, MODULE_ALIAS);
 					populateModuleColumnInfo(module, moduleNode);
 					mModules.Add(module);
 				}
@@ -215,8 +218,8 @@ namespace TELNORO.Common.Util
 
 		public void save()
 		{
-            // Writes back to the path from init(); after the other init overloads that path is
-            // still "".
+            // Writes back to the file that init() or init(string) loaded; after init(XmlDocument)
+            // there is no file, and the path is still "".
             using (StreamWriter sw = new StreamWriter(mRepositoryPath))
             {
                 mSchemaListing.Save(sw);
@@ -317,8 +320,8 @@ namespace TELNORO.Common.Util
 					string lengthInfo = mXmlHelp.getAttr(columnNode, COLUMN_LENGTH);
 					
 					// Length may use either decimal mark in the file; with a "." culture, "2,5"
-					// becomes "2.5" before parsing, while other cultures parse the text as
-					// written.
+					// becomes "2.5" before parsing, and with another culture a "." becomes that
+					// culture's mark.
 					string thisDecimalSeparator = Thread.CurrentThread.CurrentCulture.NumberFormat.NumberDecimalSeparator;
 
 					string mLengthInfo = "";
@@ -329,7 +332,7 @@ namespace TELNORO.Common.Util
 					}
 					else
 					{
-						mLengthInfo = lengthInfo;
+						mLengthInfo = lengthInfo.Replace(STYLE_US_DEC_SEP, thisDecimalSeparator);
 					}
 
 					// An unparsable length becomes 1; a missing Length attribute leaves the field

@@ -5,50 +5,37 @@ namespace TELNORO.Common.Util
 	public class SetGridColButtonMode
 	{
 		/// <summary>
-		/// Every pass takes the current row from GetRow, so the outer loop repeats the same row
-		/// rather than walking the rows. ButtonDisplayMode is set on the column, so it affects
-		/// every row.
+		/// ButtonDisplayMode is set on the columns of the grid's root table, so it affects every
+		/// row, and it is set whether or not the grid has rows yet.
 		/// </summary>
 		public static void setColbuttondisplaymode(GridEX grid, CellButtonDisplayMode displaymode)
 		{
-			for(int i = 0; i < grid.RowCount; i++)
-			{
-				GridEXRow r = grid.GetRow();
+			GridEXTable t = grid.RootTable;
 
-				for(int j = 0; j < r.Table.Columns.Count ; j++)
+			for(int j = 0; j < t.Columns.Count ; j++)
+			{
+				// Only columns that already have a button are changed.
+				if( t.Columns[j].ButtonStyle != ButtonStyle.NoButton)
 				{
-					// Only columns that already have a button are changed.
-					if( r.Cells[j].Column.ButtonStyle != ButtonStyle.NoButton)
-					{
-						r.Cells[j].Column.ButtonDisplayMode = displaymode;
-					}
+					t.Columns[j].ButtonDisplayMode = displaymode;
 				}
 			}
 		}
 
 		public static void setAllColbuttondisplaymode(GridEX grid, CellButtonDisplayMode displaymode)
 		{
-			for(int i = 0; i < grid.RowCount; i++)
-			{
-				GridEXRow r = grid.GetRow();
+			GridEXTable t = grid.RootTable;
 
-				for(int j = 0; j < r.Table.Columns.Count ; j++)
-				{
-					r.Cells[j].Column.ButtonDisplayMode = displaymode;
-				}
+			for(int j = 0; j < t.Columns.Count ; j++)
+			{
+				t.Columns[j].ButtonDisplayMode = displaymode;
 			}
 		}
 
 		public static void setSpecColbuttondisplaymode(GridEX grid, string columnKey, CellButtonDisplayMode displaymode)
 		{
-			for(int i = 0; i < grid.RowCount; i++)
-			{
-				GridEXRow r = grid.GetRow();
-
-				// Throws if no column with this key exists in the current row's table.
-				r.Cells[columnKey].Column.ButtonDisplayMode = displaymode;
-
-			}
+			// Throws if no column with this key exists in the grid's root table.
+			grid.RootTable.Columns[columnKey].ButtonDisplayMode = displaymode;
 		}
 
 	};

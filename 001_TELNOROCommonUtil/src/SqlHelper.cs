@@ -68,6 +68,7 @@ namespace TELNORO.Common.Util
 		
 		const string MSSQL_DATE_FORMAT = "CONVERT(DATETIME, '{0}', 120)";
 		const string ORACLE_DATE_FORMAT = "TO_DATE('{0}', 'YYYY-MM-DD HH24:MI:SS')";
+		const string ORACLE_TIME_FORMAT = "TO_DATE('{0}', 'HH24:MI:SS')";
 		const string DBSQL_CULTURE_NAME = "en-US";
 
 		#endregion
@@ -159,8 +160,7 @@ namespace TELNORO.Common.Util
 				throw new System.NullReferenceException("parameter fieldName is null or empty in\r\n" +
 					"buildLikeStmt(string fieldName, List<string> stringItems)");
 			}
-			// A null list throws from Count before this check; empty entries are kept and match
-			// everything.
+			// A null list throws from Count before this check; null and blank entries are skipped.
 			if (stringItems.Count <= 0)
 			{
 				throw new System.NullReferenceException("parameter stringItems is null or empty in\r\n" +
@@ -173,6 +173,7 @@ namespace TELNORO.Common.Util
 			strBuilder.Append(LEFT_PARANTHESIS);
 			foreach (string value in stringItems)
 			{
+				if (string.IsNullOrWhiteSpace(value)) continue;
 				if (hasOrRelation)
 				{
 					strBuilder.Append(SQL_OR);
@@ -312,10 +313,7 @@ namespace TELNORO.Common.Util
 			strBuilder.Append(fieldName);
 			strBuilder.Append(getSqlOperation(operationType, false));
 			
-			// The static DB type is swapped and restored around the format; this is not
-			// thread-safe, and an exception in between leaves it changed.
-			MyDBType dbTypeTemp = _myDBType;
-			_myDBType = dbType;
+			// The database is handed to toSQLValue, so the shared DBType is left as it is.
 			// A format outside these three cases appends no value, leaving only the field and the
 			// operator.
 			switch (format)
@@ -330,7 +328,6 @@ namespace TELNORO.Common.Util
 					strBuilder.Append(toSQLValue(value, TELNORO_TIME_FORMAT,dbType));
 					break;
 			}
-			_myDBType = dbTypeTemp;
 			
 			return strBuilder.ToString();
 		}
@@ -376,41 +373,43 @@ namespace TELNORO.Common.Util
 					// Quotes are doubled, so O'Brien becomes 'O''Brien'; an empty string becomes
 					// NULL, not ''.
 					return string.Format(SQL_CHAR_VALUE_EXPRESSION, temp.Replace(SQL_QUOTE, SQL_QUOTE_X2));
+				case TypeCode.Byte :
 				case TypeCode.Int16 :
 					Int16 int16Value = Convert.ToInt16(input);
 					if (hasFormat)
 					{
-						// A custom format uses the current culture, not en-US, so the decimal mark
-						// can differ.
-						return int16Value.ToString(customFormat);
+						// A custom format is written in en-US too.
+						return int16Value.ToString(customFormat, mTelnoroCultureInfo);
 					}
 					return int16Value.ToString(mTelnoroCultureInfo.NumberFormat);
+				case TypeCode.Boolean :
 				case TypeCode.Int32 :
 					Int32 int32Value = Convert.ToInt32(input);
 					if (hasFormat)
 					{
-						return int32Value.ToString(customFormat);
+						return int32Value.ToString(customFormat, mTelnoroCultureInfo);
 					}
 					return int32Value.ToString(mTelnoroCultureInfo.NumberFormat);
 				case TypeCode.Int64 :
 					Int64 int64Value = Convert.ToInt64(input);
 					if (hasFormat)
 					{
-						return int64Value.ToString(customFormat);
+						return int64Value.ToString(customFormat, mTelnoroCultureInfo);
 					}
 					return int64Value.ToString(mTelnoroCultureInfo.NumberFormat);
 				case TypeCode.Double :
 					Double doubleValue = Convert.ToDouble(input);
 					if (hasFormat)
 					{
-						return doubleValue.ToString(customFormat);
+						return doubleValue.ToString(customFormat, mTelnoroCultureInfo);
 					}
 					return doubleValue.ToString(mTelnoroCultureInfo.NumberFormat);
+				case TypeCode.Single :
 				case TypeCode.Decimal :
 					Decimal decimalValue = Convert.ToDecimal(input);
 					if (hasFormat)
 					{
-						return decimalValue.ToString(customFormat);
+						return decimalValue.ToString(customFormat, mTelnoroCultureInfo);
 					}
 					return decimalValue.ToString(mTelnoroCultureInfo.NumberFormat);
 				case TypeCode.DateTime :
@@ -423,14 +422,14 @@ namespace TELNORO.Common.Util
 					switch (dbType)
 					{
 						case MyDBType.Oracle:
-							// The same text goes to both databases; a short or time-only format
-							// must still fit the Oracle mask or style 120.
-							return string.Format(ORACLE_DATE_FORMAT, datetimeValue.ToString(customFormat));
+							// The same text goes to both databases; a short format still fits the
+							// Oracle date mask or style 120, and a time-only one takes a time mask.
+							return string.Format(customFormat == TELNORO_TIME_FORMAT ? ORACLE_TIME_FORMAT : ORACLE_DATE_FORMAT, datetimeValue.ToString(customFormat, mTelnoroCultureInfo));
 						default:
-							return string.Format(MSSQL_DATE_FORMAT, datetimeValue.ToString(customFormat));
+							return string.Format(MSSQL_DATE_FORMAT, datetimeValue.ToString(customFormat, mTelnoroCultureInfo));
 					}
-				// Types not listed, such as bool, float or byte, become NULL instead of raising an
-				// error.
+				// Types not listed, such as char or unsigned integers, become NULL instead of
+				// raising an error; a bool is written as 1 or 0.
 				default :
 					return SQL_NULL;
 			}

@@ -67,7 +67,8 @@ namespace TELNORO.Common.Util
                     mNewVersion.Push(val);
                     continue;
                 }
-                numberIncrement(val, i);
+                // The element index counts the numbers before this one, not the matches.
+                numberIncrement(val, Regex.Matches(input.Substring(0, m.Index), @"\d+").Count);
             }
 
             return buildNewNumber();

@@ -129,6 +129,8 @@ namespace TELNORO.Common.Util.Tests
             Assert.Equal("10.0", incrementer.incrementVersionNumber("9.9", true));
             Assert.Equal("1.9.10", incrementer.incrementVersionNumber("1.9.9", false));
             Assert.Equal("v1.13-beta", incrementer.incrementVersionNumber("v1.12-beta", false));
+            Assert.Equal("v10.0", incrementer.incrementVersionNumber("v9.9", true));
+            Assert.Equal("v13.0", incrementer.incrementVersionNumber("v12.9", true));
         }
 
         [Fact]

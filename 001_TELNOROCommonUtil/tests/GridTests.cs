@@ -210,7 +210,7 @@ namespace TELNORO.Common.Util.Tests
             File.WriteAllText(target, "old");
             var exporter = new ExcelExporter();
             exporter.ExportToExcelFileOnly(table, target);
-            Assert.Equal("<Table border=0><TR><TD><B>Name</B></TD><TD><B>Id</B></TD></TR><TR><TD>a<b</TD><TD align=right>12</TD></TR></Table>",
+            Assert.Equal("<Table border=0><TR><TD><B>Name</B></TD><TD><B>Id</B></TD></TR><TR><TD>a&lt;b</TD><TD align=right>12</TD></TR></Table>",
                 File.ReadAllText(target).TrimEnd());
 
             exporter.ShowExcelTableBorder = true;
@@ -347,6 +347,13 @@ namespace TELNORO.Common.Util.Tests
                 Assert.All(columns, c => Assert.Equal(CellButtonDisplayMode.CurrentRow, c.ButtonDisplayMode));
                 SetGridColButtonMode.setSpecColbuttondisplaymode(grid, "Qty", CellButtonDisplayMode.Always);
                 Assert.Equal(new[] { "Qty" }, columns.Where(c => c.ButtonDisplayMode == CellButtonDisplayMode.Always).Select(c => c.Key));
+                Grids.Close(grid);
+
+                // A grid with no rows yet.
+                grid = Grids.Shown(Grids.Orders().Clone());
+                grid.RootTable.Columns["Code"].ButtonStyle = ButtonStyle.Ellipsis;
+                SetGridColButtonMode.setColbuttondisplaymode(grid, CellButtonDisplayMode.OnEdit);
+                Assert.Equal(CellButtonDisplayMode.OnEdit, grid.RootTable.Columns["Code"].ButtonDisplayMode);
                 Grids.Close(grid);
             });
         }

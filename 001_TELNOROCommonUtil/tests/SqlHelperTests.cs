@@ -1,5 +1,7 @@
 using System;
 using System.Collections.Generic;
+using System.Globalization;
+using System.Threading;
 using Xunit;
 
 namespace TELNORO.Common.Util.Tests
@@ -46,7 +48,19 @@ namespace TELNORO.Common.Util.Tests
                 SQLHelper.buildCriteriaDateTime("D", SqlOperation.LessThan, When, DateTimeFormat.Time, MyDBType.SQLServer));
             Assert.Equal("D = CONVERT(DATETIME, '2024-01-31 13:05:09', 120)",
                 SQLHelper.buildCriteriaDateTime("D", SqlOperation.Equal, When, MyDBType.SQLServer));
-            // The database given for one call does not stay.
+            Assert.Equal("D = TO_DATE('13:05:09', 'HH24:MI:SS')",
+                SQLHelper.buildCriteriaDateTime("D", SqlOperation.Equal, When, DateTimeFormat.Time, MyDBType.Oracle));
+
+            // Under a culture with another calendar the text keeps the Gregorian year.
+            CultureInfo culture = Thread.CurrentThread.CurrentCulture;
+            Thread.CurrentThread.CurrentCulture = new CultureInfo("th-TH");
+            try { Assert.Equal("CONVERT(DATETIME, '2024-01-31 13:05:09', 120)", SQLHelper.toSQLValue(When, MyDBType.SQLServer)); }
+            finally { Thread.CurrentThread.CurrentCulture = culture; }
+
+            // The database given for one call does not stay, nor reach calls on other threads.
+            var other = new Thread(() => { for (int i = 0; i < 20000; i++) SQLHelper.buildCriteriaDateTime("D", SqlOperation.Equal, When, MyDBType.SQLServer); });
+            other.Start();
+            while (other.IsAlive) Assert.StartsWith("TO_DATE", SQLHelper.toSQLValue(When));
             Assert.Equal(MyDBType.Oracle, SQLHelper.DBType);
         }
 
@@ -81,7 +95,9 @@ namespace TELNORO.Common.Util.Tests
             Assert.Equal("1.5", SQLHelper.toSQLValue(1.5));
             Assert.Equal("2.25", SQLHelper.toSQLValue(2.25m));
             Assert.Equal("007", SQLHelper.toSQLValue(7, "000"));
-            Assert.Equal("NULL", SQLHelper.toSQLValue(true));
+            Assert.Equal("1", SQLHelper.toSQLValue(true));
+            Assert.Equal("2.5", SQLHelper.toSQLValue(2.5f));
+            Assert.Equal("7", SQLHelper.toSQLValue((byte)7));
             Assert.Equal("NULL", SQLHelper.toSQLValue(DateTime.MinValue));
             Assert.Equal("TO_DATE('2024-01-31 13:05:09', 'YYYY-MM-DD HH24:MI:SS')", SQLHelper.toSQLValue(When));
             Assert.Equal("CONVERT(DATETIME, '2024-01-31 13:05:09', 120)", SQLHelper.toSQLValue(When, MyDBType.SQLServer));

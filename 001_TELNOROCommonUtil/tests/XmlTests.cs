@@ -1,6 +1,8 @@
 using System;
+using System.Globalization;
 using System.IO;
 using System.Linq;
+using System.Threading;
 using System.Xml;
 using Xunit;
 
@@ -82,6 +84,7 @@ namespace TELNORO.Common.Util.Tests
             Assert.True(customer.mWildCard);
             Assert.Equal(2.5f, customer.mLength);
             Assert.Same(archive.getModule("Orders"), customer.mParent);
+            Assert.Equal("Orders", archive.getModuleFromAlias("ord").mName);
             SchemaListingArchive.Column number = archive.getColumn("Orders", "Order number");
             Assert.Equal(SchemaListingArchive.Column.ColumnType.Number, number.mType);
             Assert.False(number.mWildCard);
@@ -106,7 +109,6 @@ namespace TELNORO.Common.Util.Tests
             var archive = new SchemaListingArchive { ArchiveDirectory = directory, ArchiveName = "Filters" };
             archive.init();
             AssertOrders(archive);
-            Assert.Equal("ord", archive.getModuleFromAlias("ord").mAlias);
             Assert.Equal("Parts", archive.getModuleFromAlias("").mName);
 
             archive.SchemaDocument.DocumentElement.SetAttribute("Saved", "yes");
@@ -124,10 +126,23 @@ namespace TELNORO.Common.Util.Tests
             AssertOrders(fromFile);
             Assert.Equal(XmlTests.Data("SchemaListingArchive.xml"), fromFile.FilterSchemaNameLocation);
 
+            string copy = Path.Combine(Path.GetTempPath(), "schema-listing-file.xml");
+            File.Copy(XmlTests.Data("SchemaListingArchive.xml"), copy, true);
+            var toSave = new SchemaListingArchive();
+            toSave.init(copy);
+            toSave.SchemaDocument.DocumentElement.SetAttribute("Saved", "yes");
+            toSave.save();
+            Assert.Contains("Saved=\"yes\"", File.ReadAllText(copy));
+
+            // A Length with a dot, read under a culture whose decimal mark is a comma.
             var doc = new XmlDocument();
             doc.Load(XmlTests.Data("SchemaListingArchive.xml"));
+            ((XmlElement)doc.SelectSingleNode("//Column[@Name='CUSTOMER']")).SetAttribute("Length", "2.5");
             var fromDocument = new SchemaListingArchive();
-            fromDocument.init(doc);
+            CultureInfo culture = Thread.CurrentThread.CurrentCulture;
+            Thread.CurrentThread.CurrentCulture = new CultureInfo("de-DE");
+            try { fromDocument.init(doc); }
+            finally { Thread.CurrentThread.CurrentCulture = culture; }
             AssertOrders(fromDocument);
             Assert.Same(doc, fromDocument.SchemaDocument);
         }
