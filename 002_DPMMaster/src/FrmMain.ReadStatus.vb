@@ -8,8 +8,7 @@ Partial Public Class FrmMain
     Public Sub Comm_to_Status()
 
 
-        Dim i, j As Integer
-        Dim Databyte(1) As Byte
+        Dim i As Integer
 
         For i = 0 To 67
             ' Each register takes two reply bytes after the three header bytes (slave ID, function
@@ -23,7 +22,7 @@ Partial Public Class FrmMain
 
     Public Sub Comm_to_Status2()
 
-        Dim i, j As Integer
+        Dim i As Integer
 
         For i = 82 To 88
             ' The request for this reply starts at register 4082 (15 * 256 + 242) for 7 registers,
@@ -156,7 +155,7 @@ Partial Public Class FrmMain
 
     Private Sub ReadStatusDPM680(ByRef rx_OK As Boolean)
 
-        Dim z, j As Integer
+        Dim z As Integer
         Dim Parametersend() As Byte
         Dim i As Integer
         Static MyState As Integer = 0
@@ -226,12 +225,9 @@ Partial Public Class FrmMain
         Dim yr_maker As String
         Dim stateYR As Boolean
 
-        Dim yrlength As Int16
         Dim mydevice As String
         Dim yrready_for_dis As Integer
         Dim countdelay As Integer
-        Dim countNAK As Integer
-        Dim countError As Integer
         Dim NAKdetect As Integer
         Dim Parametersend() As Byte
         NAKdetect = 0
@@ -285,21 +281,21 @@ Partial Public Class FrmMain
                 yr_active = yr_active & Chr(rx_data(15))
                 yr_active = yr_active & Chr(rx_data(16))
 
-                If mydevice = "00030000" Then
+                If mydevice = DM38_Model Then
                     Me.Text = "DM38"
                     ' The icon is an embedded resource looked up by the form type's namespace, so
                     ' renaming the .ico resources breaks this line.
                     Me.Icon = New Icon(Me.GetType(), "DM38.ico")
                     yrready_for_dis = 1
-                ElseIf mydevice = "00030100" Then
+                ElseIf mydevice = DPM380_Model Then
                     Me.Text = "DPM380"
                     Me.Icon = New Icon(Me.GetType(), "DPM380.ico")
                     yrready_for_dis = 1
-                ElseIf mydevice = "00030300" Then
+                ElseIf mydevice = DPM380_Ila_Model Then
                     Me.Text = "DPM380"
                     Me.Icon = New Icon(Me.GetType(), "DPM380.ico")
                     yrready_for_dis = 1
-                ElseIf mydevice = "00030200" Then
+                ElseIf mydevice = DPM680_Model Then
                     Me.Text = "DPM680"
                     Me.Icon = New Icon(Me.GetType(), "DPM680.ico")
                     yrready_for_dis = 1
@@ -780,7 +776,7 @@ error_exit_stateYR:
         '***************************************************************************************
         'Disable unsupported features in DPM680
         '***************************************************************************************
-        nebMaxRealPowerDemand.Text = "Not Applicable"
+        nebMaxRealPowerDemand.Text = Not_Applicable
         ' The same form serves DM38, DPM380 and DPM680. Each DPM680 read therefore sets Enabled
         ' and TextAlign explicitly instead of relying on the state left by the previous model.
         ' Only the maximum real power demand field is disabled and centred.

@@ -11,35 +11,35 @@ Partial Public Class FrmMain
     Sub Status_to_Display()
 
         'Energy
-        nebRealEnergyP.Text = Format(Combine_word(GM_Regs(0), GM_Regs(1)), "").ToString
-        nebRealEnergyN.Text = Format(Combine_word(GM_Regs(2), GM_Regs(3)), "").ToString
-        nebApparentEnergy.Text = Format(Combine_word(GM_Regs(6), GM_Regs(7)), "").ToString
-        nebReactiveEnergyP.Text = Format(Combine_word(GM_Regs(8), GM_Regs(9)), "").ToString
-        nebReactiveEnergyN.Text = Format(Combine_word(GM_Regs(10), GM_Regs(11)), "").ToString
+        nebRealEnergyP.Text = Format(Combine_word(GM_Regs(0), GM_Regs(1)), "")
+        nebRealEnergyN.Text = Format(Combine_word(GM_Regs(2), GM_Regs(3)), "")
+        nebApparentEnergy.Text = Format(Combine_word(GM_Regs(6), GM_Regs(7)), "")
+        nebReactiveEnergyP.Text = Format(Combine_word(GM_Regs(8), GM_Regs(9)), "")
+        nebReactiveEnergyN.Text = Format(Combine_word(GM_Regs(10), GM_Regs(11)), "")
 
         ' Signed quantities such as real and reactive power go through checkSign instead of
         ' Format, so they can show negative values.
         scaled_valueSign = Combine_word(GM_Regs(12), GM_Regs(13))
         nebTotRealPower.Text = checkSign(scaled_valueSign).ToString
 
-        nebTotApparentPower.Text = Format(Combine_word(GM_Regs(14), GM_Regs(15)), "").ToString
+        nebTotApparentPower.Text = Format(Combine_word(GM_Regs(14), GM_Regs(15)), "")
 
         scaled_valueSign = Combine_word(GM_Regs(16), GM_Regs(17))
         nebTotReactivePower.Text = checkSign(scaled_valueSign).ToString
 
         ' Power factor and frequency are single registers, not pairs.
-        nebTotPowerFactor.Text = Format((GM_Regs(18) * 0.001), "N3").ToString
-        nebFrequency.Text = Format((GM_Regs(19) * 0.01), "N2").ToString
-        nebCurrent_A.Text = Format((Combine_word(GM_Regs(20), GM_Regs(21)) * 0.001), "N3").ToString
-        nebCurrent_B.Text = Format((Combine_word(GM_Regs(22), GM_Regs(23)) * 0.001), "N3").ToString
-        nebCurrent_C.Text = Format((Combine_word(GM_Regs(24), GM_Regs(25)) * 0.001), "N3").ToString
-        nebCurrent_N.Text = Format((Combine_word(GM_Regs(26), GM_Regs(27)) * 0.001), "N3").ToString
-        nebVoltageAB.Text = Format((Combine_word(GM_Regs(28), GM_Regs(29)) * 0.1), "N1").ToString
-        nebVoltageBC.Text = Format((Combine_word(GM_Regs(30), GM_Regs(31)) * 0.1), "N1").ToString
-        nebVoltageAC.Text = Format((Combine_word(GM_Regs(32), GM_Regs(33)) * 0.1), "N1").ToString
-        nebVoltageAN.Text = Format((Combine_word(GM_Regs(34), GM_Regs(35)) * 0.1), "N1").ToString
-        nebVoltageBN.Text = Format((Combine_word(GM_Regs(36), GM_Regs(37)) * 0.1), "N1").ToString
-        nebVoltageCN.Text = Format((Combine_word(GM_Regs(38), GM_Regs(39)) * 0.1), "N1").ToString
+        nebTotPowerFactor.Text = Format((GM_Regs(18) * 0.001), "N3")
+        nebFrequency.Text = Format((GM_Regs(19) * 0.01), "N2")
+        nebCurrent_A.Text = Format((Combine_word(GM_Regs(20), GM_Regs(21)) * 0.001), "N3")
+        nebCurrent_B.Text = Format((Combine_word(GM_Regs(22), GM_Regs(23)) * 0.001), "N3")
+        nebCurrent_C.Text = Format((Combine_word(GM_Regs(24), GM_Regs(25)) * 0.001), "N3")
+        nebCurrent_N.Text = Format((Combine_word(GM_Regs(26), GM_Regs(27)) * 0.001), "N3")
+        nebVoltageAB.Text = Format((Combine_word(GM_Regs(28), GM_Regs(29)) * 0.1), "N1")
+        nebVoltageBC.Text = Format((Combine_word(GM_Regs(30), GM_Regs(31)) * 0.1), "N1")
+        nebVoltageAC.Text = Format((Combine_word(GM_Regs(32), GM_Regs(33)) * 0.1), "N1")
+        nebVoltageAN.Text = Format((Combine_word(GM_Regs(34), GM_Regs(35)) * 0.1), "N1")
+        nebVoltageBN.Text = Format((Combine_word(GM_Regs(36), GM_Regs(37)) * 0.1), "N1")
+        nebVoltageCN.Text = Format((Combine_word(GM_Regs(38), GM_Regs(39)) * 0.1), "N1")
 
         scaled_valueSign = Combine_word(GM_Regs(40), GM_Regs(41))
         nebRealPower_A.Text = checkSign(scaled_valueSign).ToString
@@ -50,9 +50,9 @@ Partial Public Class FrmMain
         scaled_valueSign = Combine_word(GM_Regs(44), GM_Regs(45))
         nebRealPower_C.Text = checkSign(scaled_valueSign).ToString
 
-        nebApparentPower_A.Text = Format(Combine_word(GM_Regs(46), GM_Regs(47)), "").ToString
-        nebApparentPower_B.Text = Format(Combine_word(GM_Regs(48), GM_Regs(49)), "").ToString
-        nebApparentPower_C.Text = Format(Combine_word(GM_Regs(50), GM_Regs(51)), "").ToString
+        nebApparentPower_A.Text = Format(Combine_word(GM_Regs(46), GM_Regs(47)), "")
+        nebApparentPower_B.Text = Format(Combine_word(GM_Regs(48), GM_Regs(49)), "")
+        nebApparentPower_C.Text = Format(Combine_word(GM_Regs(50), GM_Regs(51)), "")
 
         scaled_valueSign = Combine_word(GM_Regs(52), GM_Regs(53))
         nebReactivePower_A.Text = checkSign(scaled_valueSign).ToString
@@ -78,45 +78,45 @@ Partial Public Class FrmMain
         nebMaxRealPowerDemand.Text = checkSign(scaled_valueSign).ToString
 
         ' THD values are single registers in tenths of a percent. A raw 35 shows as 3.5.
-        nebCurrentTHD_A.Text = Format((GM_Regs(82) * 0.1), "N1").ToString
-        nebCurrentTHD_B.Text = Format((GM_Regs(83) * 0.1), "N1").ToString
-        nebCurrentTHD_C.Text = Format((GM_Regs(84) * 0.1), "N1").ToString
-        nebVoltageTHD_A.Text = Format((GM_Regs(85) * 0.1), "N1").ToString
-        nebVoltageTHD_B.Text = Format((GM_Regs(86) * 0.1), "N1").ToString
-        nebVoltageTHD_C.Text = Format((GM_Regs(87) * 0.1), "N1").ToString
+        nebCurrentTHD_A.Text = Format((GM_Regs(82) * 0.1), "N1")
+        nebCurrentTHD_B.Text = Format((GM_Regs(83) * 0.1), "N1")
+        nebCurrentTHD_C.Text = Format((GM_Regs(84) * 0.1), "N1")
+        nebVoltageTHD_A.Text = Format((GM_Regs(85) * 0.1), "N1")
+        nebVoltageTHD_B.Text = Format((GM_Regs(86) * 0.1), "N1")
+        nebVoltageTHD_C.Text = Format((GM_Regs(87) * 0.1), "N1")
 
         ' not in DPM 680
-        nebReactivePowerDemand.Text = "Not Applicable"
+        nebReactivePowerDemand.Text = Not_Applicable
         nebReactivePowerDemand.Enabled = False
         nebReactivePowerDemand.TextAlign = HorizontalAlignment.Center
-        nebApparentPowerDemand.Text = "Not Applicable"
+        nebApparentPowerDemand.Text = Not_Applicable
         nebApparentPowerDemand.Enabled = False
         nebApparentPowerDemand.TextAlign = HorizontalAlignment.Center
-        nebPosSeqPhaseVolt.Text = "Not Applicable"
+        nebPosSeqPhaseVolt.Text = Not_Applicable
         nebPosSeqPhaseVolt.Enabled = False
         nebPosSeqPhaseVolt.TextAlign = HorizontalAlignment.Center
-        nebNegSeqPhaseVolt.Text = "Not Applicable"
+        nebNegSeqPhaseVolt.Text = Not_Applicable
         nebNegSeqPhaseVolt.Enabled = False
         nebNegSeqPhaseVolt.TextAlign = HorizontalAlignment.Center
-        nebZeroSeqPhaseVolt.Text = "Not Applicable"
+        nebZeroSeqPhaseVolt.Text = Not_Applicable
         nebZeroSeqPhaseVolt.Enabled = False
         nebZeroSeqPhaseVolt.TextAlign = HorizontalAlignment.Center
-        nebPosSeqCurrent.Text = "Not Applicable"
+        nebPosSeqCurrent.Text = Not_Applicable
         nebPosSeqCurrent.Enabled = False
         nebPosSeqCurrent.TextAlign = HorizontalAlignment.Center
-        nebNegSeqCurrent.Text = "Not Applicable"
+        nebNegSeqCurrent.Text = Not_Applicable
         nebNegSeqCurrent.Enabled = False
         nebNegSeqCurrent.TextAlign = HorizontalAlignment.Center
-        nebZeroSeqCurrent.Text = "Not Applicable"
+        nebZeroSeqCurrent.Text = Not_Applicable
         nebZeroSeqCurrent.Enabled = False
         nebZeroSeqCurrent.TextAlign = HorizontalAlignment.Center
-        nebCurrentDemandA.Text = "Not Applicable"
+        nebCurrentDemandA.Text = Not_Applicable
         nebCurrentDemandA.Enabled = False
         nebCurrentDemandA.TextAlign = HorizontalAlignment.Center
-        nebCurrentDemandB.Text = "Not Applicable"
+        nebCurrentDemandB.Text = Not_Applicable
         nebCurrentDemandB.Enabled = False
         nebCurrentDemandB.TextAlign = HorizontalAlignment.Center
-        nebCurrentDemandC.Text = "Not Applicable"
+        nebCurrentDemandC.Text = Not_Applicable
         nebCurrentDemandC.Enabled = False
         nebCurrentDemandC.TextAlign = HorizontalAlignment.Center
 
@@ -148,7 +148,7 @@ Partial Public Class FrmMain
         Current_Add = RelayAddress
         Dim reg As String
         Dim model As String
-        Dim partial_addr, no_reg As Integer
+        Dim detect_try, no_reg As Integer
 
         ' Setting reads need the open port; if it cannot be opened, nothing is sent and the error
         ' status is shown.
@@ -158,7 +158,7 @@ Partial Public Class FrmMain
 
         ' Detection stops at the first reply. If all six tries fail, Me.Text and no_slave keep
         ' whatever they held before.
-        For partial_addr = 0 To 5 ' try 6 time to detect the meter type
+        For detect_try = 0 To 5 ' try 6 time to detect the meter type
             Dim cmd(7) As Byte
             cmd(0) = Current_Add
             ' Reads 8 registers starting at register 0. Bytes 3 to 10 of the reply hold the type
@@ -190,19 +190,19 @@ Partial Public Class FrmMain
                 ' Me.Text is set to the model name and later tested throughout the form to choose
                 ' register counts, grid layout and write rules. Changing these captions changes
                 ' that branching. Two different codes both map to DPM380.
-                If reg = "00030000" Then
+                If reg = DM38_Model Then
                     Me.Text = "DM38"
                     Me.Icon = New Icon(Me.GetType(), "DM38.ico")
                     no_slave = 1
-                ElseIf reg = "00030100" Then
+                ElseIf reg = DPM380_Model Then
                     Me.Text = "DPM380"
                     Me.Icon = New Icon(Me.GetType(), "DPM380.ico")
                     no_slave = 1
-                ElseIf reg = "00030300" Then
+                ElseIf reg = DPM380_Ila_Model Then
                     Me.Text = "DPM380"
                     Me.Icon = New Icon(Me.GetType(), "DPM380.ico")
                     no_slave = 1
-                ElseIf reg = "00030200" Then
+                ElseIf reg = DPM680_Model Then
                     Me.Text = "DPM680"
                     Me.Icon = New Icon(Me.GetType(), "DPM680.ico")
                     no_slave = 1

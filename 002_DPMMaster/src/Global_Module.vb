@@ -321,8 +321,6 @@ Module Global_Module
         Dim good_data As Boolean
 
         Dim Temp As Single
-        Dim i As Integer
-        Dim str As String
         Dim max As Integer
 
 
@@ -346,8 +344,7 @@ Module Global_Module
                 ' Discard stale bytes still in the input buffer so they are not counted as part of
                 ' this reply.
                 If SerialPort1.BytesToRead = 0 Then Exit Do
-                i = SerialPort1.ReadByte
-                str = i.ToString
+                SerialPort1.ReadByte()
             Loop While SerialPort1.BytesToRead <> 0
 
 
@@ -405,7 +402,7 @@ Module Global_Module
                     If a = 1 Then
                         If rx_count > 2 Then
                             If rx_data(0) = Addr Then
-                                CRC_16(rx_data, CInt(rx_count - 3), crcHigh, crcLow)
+                                CRC_16(rx_data, rx_count - 3, crcHigh, crcLow)
                                 If rx_data(rx_count - 1) = crcHigh And rx_data(rx_count - 2) = crcLow Then
                                     good_data = True
                                     Exit While
@@ -429,7 +426,7 @@ Module Global_Module
         ' bit set, and 0 is everything else, including short replies and CRC mismatches.
         If rx_count > 2 Then
             If rx_data(0) = Addr Then
-                CRC_16(rx_data, CInt(rx_count - 3), crcHigh, crcLow)
+                CRC_16(rx_data, rx_count - 3, crcHigh, crcLow)
                 If rx_data(rx_count - 1) = crcHigh And rx_data(rx_count - 2) = crcLow Then
                     ' A set high bit in the function byte marks an error reply from the meter.
                     If (rx_data(1) And &H80) = 0 Then
@@ -491,13 +488,11 @@ Module Global_Module
         Dim flag As Boolean
 
         Dim crc_value As UInt16 = &HFFFF
-        Dim m_total As Integer
         Dim m_mod As UInt16
         Dim n As Integer
         Dim temp As Byte
 
-        m_total = total
-        For n = 0 To m_total
+        For n = 0 To total
             temp = concatstring(n)
 
             ' Reflected CRC-16: start at 0xFFFF, XOR each byte into the low bits, then shift right
