@@ -34,11 +34,11 @@ namespace TELNORO.Common.Util
 		{
 			get
 			{
-				return mVisisble;
+				return mVisible;
 			}
 			set
 			{
-				mVisisble = value;
+				mVisible = value;
 			}
 		}
 
@@ -59,7 +59,7 @@ namespace TELNORO.Common.Util
 		/// and an empty name unless the constructor supplies one.
 		/// </summary>
 		private Font mMyFont = new Font(FontFamily.GenericSansSerif,8);
-		private bool mVisisble = true;
+		private bool mVisible = true;
 		private string mName = String.Empty;
 	}
 }
